@@ -1,0 +1,100 @@
+Imports System.Threading
+
+Public Class MainForm
+
+    Dim nt As Thread
+    Dim YearsToSimulate As ULong = 1
+    Dim diffsecs As Integer
+    Dim tsTrue As Decimal
+    Dim tsTheory As Decimal
+    Dim SecondsInYear As ULong = 31536000
+    Dim ToValue As ULong = 0
+    Dim StopNow As Boolean = False
+
+
+    Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' Shows the form first so it can own the parameters dialog.
+        Show()
+        Application.DoEvents()
+        LoadForm()
+    End Sub
+
+    Sub LoadForm()
+        Dim f As New GetParams
+        Dim d As DialogResult = f.ShowDialog(Me)
+        Dim dt As DateTime = f.Start
+        ' End exits the whole program when the dialog is cancelled.
+        If d <> Windows.Forms.DialogResult.OK Then End
+        YearsToSimulate = f.Value
+
+        ' Progress counts tenths of seconds so one year (3,153,600) fits in Integer.
+        Progress.Maximum = CInt(((SecondsInYear * YearsToSimulate) / 10))
+        Progress.Value = 0
+        StopNow = False
+        tsTrue = 0
+        tsTheory = 0
+
+        nt = New Thread(AddressOf Me.Run)
+        nt.Start()
+        ' Polls the fields the worker updates; DoEvents keeps Stop responsive until the thread
+        ' ends.
+        Do
+            lblTrue.Text = Format(dt.AddSeconds(tsTrue), "MM/dd/yyyy HH:mm:ss")
+            lblLunar.Text = Format(dt.AddSeconds(tsTheory), "MM/dd/yyyy HH:mm:ss")
+
+            Dim tsTmep As New TimeSpan(0, 0, CInt(tsTheory - tsTrue))
+
+            lblDiff.Text = "Days: " & tsTmep.Days.ToString.PadRight(3) & " Hours: " & tsTmep.Hours.ToString.PadRight(2) & " Minutes: " & tsTmep.Minutes.ToString.PadRight(2) & " Seconds: " & tsTmep.Seconds.ToString.PadRight(2)
+            Progress.Value = CInt(tsTrue / 10)
+            Application.DoEvents()
+        Loop While nt.IsAlive
+
+        ' A stopped run skips the final summary.
+        If Not StopNow Then
+
+            lblTrue.Text = Format(dt.AddSeconds(tsTrue), "MM/dd/yyyy HH:mm:ss")
+            lblLunar.Text = Format(dt.AddSeconds(tsTheory), "MM/dd/yyyy HH:mm:ss")
+            lblDiff.Text = tsTrue - tsTheory
+
+            Dim tsTmep As New TimeSpan(0, 0, CInt(tsTheory - tsTrue))
+
+            lblDiff.Text = "Days: " & tsTmep.Days.ToString.PadRight(3) & " Hours: " & tsTmep.Hours.ToString.PadRight(2) & " Minutes: " & tsTmep.Minutes.ToString.PadRight(2) & " Seconds: " & tsTmep.Seconds.ToString.PadRight(2)
+
+            Progress.Value = Progress.Maximum
+            Application.DoEvents()
+
+            MsgBox("Actual difference in Seconds Precision: " & (tsTheory - tsTrue).ToString, MsgBoxStyle.Information)
+        End If
+
+    End Sub
+
+    Sub Run()
+        Try
+            ToValue = SecondsInYear * YearsToSimulate
+            ' Steps in whole hours, 8760 iterations per simulated year.
+            For i As ULong = 1 To ToValue Step 3600
+                tsTrue += 3600
+                ' Each simulated hour the circular clock gains about 1.1118 s, so one year of 8760
+                ' hours drifts about 9739 s, roughly 2.7 hours.
+                tsTheory += 3601.111767123287
+                Thread.Sleep(0)
+                If StopNow Then Exit For
+            Next
+        Catch ex As Exception
+            MsgBox(ex.ToString)
+        End Try
+    End Sub
+
+    Private Sub Button1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button1.Click
+        StopNow = True
+    End Sub
+
+    Private Sub Button2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button2.Click
+        LoadForm()
+    End Sub
+
+    Private Sub Button3_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button3.Click
+        End
+    End Sub
+
+End Class
