@@ -12,7 +12,7 @@ Public Class MainForm
     Dim StopNow As Boolean = False
 
 
-    Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
         ' Shows the form first so it can own the parameters dialog.
         Show()
         Application.DoEvents()
