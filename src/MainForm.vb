@@ -90,7 +90,12 @@ Public Class MainForm
     End Sub
 
     Private Sub Button2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button2.Click
+        ' Ends a run still going before the new one starts; StopNow then keeps that run's summary from
+        ' showing once the new run returns to its loop.
+        StopNow = True
+        If nt IsNot Nothing Then nt.Join()
         LoadForm()
+        StopNow = True
     End Sub
 
     Private Sub Button3_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button3.Click

@@ -8,14 +8,15 @@ Public Class MainFormTests
     Private ReadOnly Answers As New Queue(Of Object())  ' start and years for each dialog, in order
     Private ReadOnly Seen As New List(Of Form)
     Private Dialogs, Messages As Integer
-    Private PressStop As Boolean
+    Private Press As String  ' the button to press once the progress bar has moved
 
     Private Sub Play(ByVal sender As Object, ByVal e As EventArgs)
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
             If TypeOf f Is MainForm Then
-                If PressStop AndAlso CType(Find(f, "Progress"), ProgressBar).Value > 0 Then
-                    PressStop = False
-                    CType(Find(f, "Button1"), Button).PerformClick()
+                If Press IsNot Nothing AndAlso CType(Find(f, "Progress"), ProgressBar).Value > 0 Then
+                    Dim b = CType(Find(f, Press), Button)
+                    Press = Nothing
+                    b.BeginInvoke(New MethodInvoker(AddressOf b.PerformClick))  ' after this tick, so that ticks go on
                 End If
             ElseIf Not Seen.Contains(f) Then
                 Seen.Add(f)
@@ -128,9 +129,9 @@ Public Class MainFormTests
     <Fact>
     Public Sub StopEndsTheRunEarlyWithoutTheSummary()
         Answers.Enqueue({#1/1/2000#, 680})
-        PressStop = True
+        Press = "Button1"
         WithMainForm(Sub(main)
-                     Pump(AddressOf main.Show, Function() Not PressStop)
+                     Pump(AddressOf main.Show, Function() Press Is Nothing)
                      Dim bar = CType(Find(main, "Progress"), ProgressBar)
                      Assert.InRange(bar.Value, 1, bar.Maximum - 1)
                      Assert.Equal(0, Messages)
@@ -145,6 +146,19 @@ Public Class MainFormTests
                      Pump(AddressOf main.Show, Function() Messages = 1)
                      Pump(AddressOf CType(Find(main, "Button2"), Button).PerformClick, Function() Messages = 2)
                      Assert.Equal(2, Dialogs)
+                     AssertLabels(main, "06/14/2012 12:00:00", "06/14/2012 17:24:38", "Days: 0   Hours: 5  Minutes: 24 Seconds: 38")
+                     End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub RestartDuringARunEndsItAndRunsOnlyTheNewOne()
+        Answers.Enqueue({#1/1/2000#, 680})
+        Answers.Enqueue({#6/15/2010 12:00:00 PM#, 2})
+        Press = "Button2"
+        WithMainForm(Sub(main)
+                     Pump(AddressOf main.Show, Function() Messages > 0)
+                     Assert.Equal(2, Dialogs)
+                     Assert.Equal(1, Messages)
                      AssertLabels(main, "06/14/2012 12:00:00", "06/14/2012 17:24:38", "Days: 0   Hours: 5  Minutes: 24 Seconds: 38")
                      End Sub)
     End Sub
