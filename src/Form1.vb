@@ -5,6 +5,7 @@ Public Class Form1
     Dim cd As Date = Now
     Dim ld As Date = cd.AddYears(1)
     Dim tsTrue, tsTheory As Decimal
+    Dim TotalsLock As New Object
     Const SecondsInAYear As Decimal = 31536000
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Show()
@@ -17,13 +18,15 @@ Public Class Form1
         Dim startTime As Date = Now
         Dim tsyear As TimeSpan
         Do
-            lblTrue.Text = Format(startTime.AddSeconds(tsTrue), "MM/dd/yy hh:mm:ss")
-            lblLunar.Text = Format(startTime.AddSeconds(tsTheory), "MM/dd/yy hh:mm:ss")
-            lblDiff.Text = tsTrue - tsTheory
-            ' Fractional seconds are rounded to whole seconds here.
-            tsyear = New TimeSpan(0, 0, tsTheory - tsTrue)
-            lblDiff.Text = "Days: " & tsyear.Days.ToString.PadRight(3) & " Hours: " & tsyear.Hours.ToString.PadRight(2) & " Minutes: " & tsyear.Minutes.ToString.PadRight(2) & " Seconds: " & tsyear.Seconds.ToString.PadRight(2)
-            Progress.Value = tsTrue
+            SyncLock TotalsLock
+                lblTrue.Text = Format(startTime.AddSeconds(tsTrue), "MM/dd/yy hh:mm:ss")
+                lblLunar.Text = Format(startTime.AddSeconds(tsTheory), "MM/dd/yy hh:mm:ss")
+                lblDiff.Text = tsTrue - tsTheory
+                ' Fractional seconds are rounded to whole seconds here.
+                tsyear = New TimeSpan(0, 0, tsTheory - tsTrue)
+                lblDiff.Text = "Days: " & tsyear.Days.ToString.PadRight(3) & " Hours: " & tsyear.Hours.ToString.PadRight(2) & " Minutes: " & tsyear.Minutes.ToString.PadRight(2) & " Seconds: " & tsyear.Seconds.ToString.PadRight(2)
+                Progress.Value = tsTrue
+            End SyncLock
             Application.DoEvents()
             Thread.Sleep(10)
         Loop While nt.IsAlive
@@ -39,10 +42,12 @@ Public Class Form1
     Sub Run()
         Try
             For blah As Integer = 1 To 31536000
-                tsTrue += 1
-                ' Each tick adds 0.00031 s more than the elliptical clock. After 31,536,000 ticks
-                ' that is 9,776.16 s, about 2 h 42 min 56 s ahead.
-                tsTheory += 1.00031
+                SyncLock TotalsLock
+                    tsTrue += 1
+                    ' Each tick adds 0.00031 s more than the elliptical clock. After 31,536,000 ticks
+                    ' that is 9,776.16 s, about 2 h 42 min 56 s ahead.
+                    tsTheory += 1.00031
+                End SyncLock
                 Thread.Sleep(0)
             Next
         Catch ex As Exception

@@ -10,6 +10,7 @@ Public Class MainForm
     Dim SecondsInYear As ULong = 31536000
     Dim ToValue As ULong = 0
     Dim StopNow As Boolean = False
+    Dim TotalsLock As New Object
 
 
     Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
@@ -39,13 +40,18 @@ Public Class MainForm
         ' Polls the fields the worker updates; DoEvents keeps Stop responsive until the thread
         ' ends.
         Do
-            lblTrue.Text = Format(dt.AddSeconds(tsTrue), "MM/dd/yyyy HH:mm:ss")
-            lblLunar.Text = Format(dt.AddSeconds(tsTheory), "MM/dd/yyyy HH:mm:ss")
+            Dim nowTrue, nowTheory As Decimal
+            SyncLock TotalsLock
+                nowTrue = tsTrue
+                nowTheory = tsTheory
+            End SyncLock
+            lblTrue.Text = Format(dt.AddSeconds(nowTrue), "MM/dd/yyyy HH:mm:ss")
+            lblLunar.Text = Format(dt.AddSeconds(nowTheory), "MM/dd/yyyy HH:mm:ss")
 
-            Dim tsTmep As New TimeSpan(0, 0, CInt(tsTheory - tsTrue))
+            Dim tsTmep As New TimeSpan(0, 0, CInt(nowTheory - nowTrue))
 
             lblDiff.Text = "Days: " & tsTmep.Days.ToString.PadRight(3) & " Hours: " & tsTmep.Hours.ToString.PadRight(2) & " Minutes: " & tsTmep.Minutes.ToString.PadRight(2) & " Seconds: " & tsTmep.Seconds.ToString.PadRight(2)
-            Progress.Value = CInt(tsTrue / 10)
+            Progress.Value = CInt(nowTrue / 10)
             Application.DoEvents()
         Loop While nt.IsAlive
 
@@ -73,10 +79,12 @@ Public Class MainForm
             ToValue = SecondsInYear * YearsToSimulate
             ' Steps in whole hours, 8760 iterations per simulated year.
             For i As ULong = 1 To ToValue Step 3600
-                tsTrue += 3600
-                ' Each simulated hour the circular clock gains about 1.1118 s, so one year of 8760
-                ' hours drifts about 9739 s, roughly 2.7 hours.
-                tsTheory += 3601.111767123287
+                SyncLock TotalsLock
+                    tsTrue += 3600
+                    ' Each simulated hour the circular clock gains about 1.1118 s, so one year of 8760
+                    ' hours drifts about 9739 s, roughly 2.7 hours.
+                    tsTheory += 3601.111767123287
+                End SyncLock
                 Thread.Sleep(0)
                 If StopNow Then Exit For
             Next
