@@ -39,6 +39,11 @@ Public Class Form1
         Progress.Value = tsTrue
         MsgBox("Complete")
     End Sub
+    ' Closing the window ends the program, so that the run neither goes on with no window nor shows
+    ' its completion box after it.
+    Private Sub Form1_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles MyBase.FormClosed
+        End
+    End Sub
     Sub Run()
         Try
             For blah As Integer = 1 To 31536000

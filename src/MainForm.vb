@@ -27,6 +27,7 @@ Public Class MainForm
         ' End exits the whole program when the dialog is cancelled.
         If d <> Windows.Forms.DialogResult.OK Then End
         YearsToSimulate = f.Value
+        f.Dispose()
 
         ' Progress counts tenths of seconds so one year (3,153,600) fits in Integer.
         Progress.Maximum = CInt(((SecondsInYear * YearsToSimulate) / 10))
@@ -95,6 +96,12 @@ Public Class MainForm
 
     Private Sub Button1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button1.Click
         StopNow = True
+    End Sub
+
+    ' Closing the window ends the program as Exit does, so that a run still going neither shows its
+    ' summary with no window nor keeps the program alive.
+    Private Sub MainForm_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles MyBase.FormClosed
+        End
     End Sub
 
     Private Sub Button2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button2.Click
