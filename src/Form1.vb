@@ -16,15 +16,15 @@ Public Class Form1
         ' Maximum equals the tick count in Run, so Progress.Value stays in range even at the end.
         Progress.Maximum = SecondsInAYear
         Dim startTime As Date = Now
-        Dim tsyear As TimeSpan
+        Dim tsDiff As TimeSpan
         Do
             SyncLock TotalsLock
                 lblTrue.Text = Format(startTime.AddSeconds(tsTrue), "MM/dd/yy hh:mm:ss")
                 lblLunar.Text = Format(startTime.AddSeconds(tsTheory), "MM/dd/yy hh:mm:ss")
                 lblDiff.Text = tsTrue - tsTheory
                 ' Fractional seconds are rounded to whole seconds here.
-                tsyear = New TimeSpan(0, 0, tsTheory - tsTrue)
-                lblDiff.Text = "Days: " & tsyear.Days.ToString.PadRight(3) & " Hours: " & tsyear.Hours.ToString.PadRight(2) & " Minutes: " & tsyear.Minutes.ToString.PadRight(2) & " Seconds: " & tsyear.Seconds.ToString.PadRight(2)
+                tsDiff = New TimeSpan(0, 0, tsTheory - tsTrue)
+                lblDiff.Text = "Days: " & tsDiff.Days.ToString.PadRight(3) & " Hours: " & tsDiff.Hours.ToString.PadRight(2) & " Minutes: " & tsDiff.Minutes.ToString.PadRight(2) & " Seconds: " & tsDiff.Seconds.ToString.PadRight(2)
                 Progress.Value = tsTrue
             End SyncLock
             Application.DoEvents()
@@ -34,8 +34,8 @@ Public Class Form1
         lblTrue.Text = Format(startTime.AddSeconds(tsTrue), "MM/dd/yy hh:mm:ss")
         lblLunar.Text = Format(startTime.AddSeconds(tsTheory), "MM/dd/yy hh:mm:ss")
         lblDiff.Text = tsTrue - tsTheory
-        tsyear = New TimeSpan(0, 0, tsTheory - tsTrue)
-        lblDiff.Text = "Days: " & tsyear.Days.ToString.PadRight(3) & " Hours: " & tsyear.Hours.ToString.PadRight(2) & " Minutes: " & tsyear.Minutes.ToString.PadRight(2) & " Seconds: " & tsyear.Seconds.ToString.PadRight(2)
+        tsDiff = New TimeSpan(0, 0, tsTheory - tsTrue)
+        lblDiff.Text = "Days: " & tsDiff.Days.ToString.PadRight(3) & " Hours: " & tsDiff.Hours.ToString.PadRight(2) & " Minutes: " & tsDiff.Minutes.ToString.PadRight(2) & " Seconds: " & tsDiff.Seconds.ToString.PadRight(2)
         Progress.Value = tsTrue
         MsgBox("Complete")
     End Sub
@@ -46,7 +46,7 @@ Public Class Form1
     End Sub
     Sub Run()
         Try
-            For blah As Integer = 1 To 31536000
+            For tick As Integer = 1 To SecondsInAYear
                 SyncLock TotalsLock
                     tsTrue += 1
                     ' Each tick adds 0.00031 s more than the elliptical clock. After 31,536,000 ticks

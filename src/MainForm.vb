@@ -13,7 +13,7 @@ Public Class MainForm
     Dim TotalsLock As New Object
 
 
-    Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
+    Private Sub MainForm_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
         ' Shows the form first so it can own the parameters dialog.
         Show()
         Application.DoEvents()
@@ -30,7 +30,7 @@ Public Class MainForm
         f.Dispose()
 
         ' Progress counts tenths of seconds so one year (3,153,600) fits in Integer.
-        Progress.Maximum = CInt(((SecondsInYear * YearsToSimulate) / 10))
+        Progress.Maximum = CInt(SecondsInYear * YearsToSimulate / 10)
         Progress.Value = 0
         StopNow = False
         tsTrue = 0
@@ -49,9 +49,9 @@ Public Class MainForm
             lblTrue.Text = Format(dt.AddSeconds(nowTrue), "MM/dd/yyyy HH:mm:ss")
             lblLunar.Text = Format(dt.AddSeconds(nowTheory), "MM/dd/yyyy HH:mm:ss")
 
-            Dim tsTmep As New TimeSpan(0, 0, CInt(nowTheory - nowTrue))
+            Dim tsDiff As New TimeSpan(0, 0, CInt(nowTheory - nowTrue))
 
-            lblDiff.Text = "Days: " & tsTmep.Days.ToString.PadRight(3) & " Hours: " & tsTmep.Hours.ToString.PadRight(2) & " Minutes: " & tsTmep.Minutes.ToString.PadRight(2) & " Seconds: " & tsTmep.Seconds.ToString.PadRight(2)
+            lblDiff.Text = "Days: " & tsDiff.Days.ToString.PadRight(3) & " Hours: " & tsDiff.Hours.ToString.PadRight(2) & " Minutes: " & tsDiff.Minutes.ToString.PadRight(2) & " Seconds: " & tsDiff.Seconds.ToString.PadRight(2)
             Progress.Value = CInt(nowTrue / 10)
             Application.DoEvents()
         Loop While nt.IsAlive
@@ -63,9 +63,9 @@ Public Class MainForm
             lblLunar.Text = Format(dt.AddSeconds(tsTheory), "MM/dd/yyyy HH:mm:ss")
             lblDiff.Text = tsTrue - tsTheory
 
-            Dim tsTmep As New TimeSpan(0, 0, CInt(tsTheory - tsTrue))
+            Dim tsDiff As New TimeSpan(0, 0, CInt(tsTheory - tsTrue))
 
-            lblDiff.Text = "Days: " & tsTmep.Days.ToString.PadRight(3) & " Hours: " & tsTmep.Hours.ToString.PadRight(2) & " Minutes: " & tsTmep.Minutes.ToString.PadRight(2) & " Seconds: " & tsTmep.Seconds.ToString.PadRight(2)
+            lblDiff.Text = "Days: " & tsDiff.Days.ToString.PadRight(3) & " Hours: " & tsDiff.Hours.ToString.PadRight(2) & " Minutes: " & tsDiff.Minutes.ToString.PadRight(2) & " Seconds: " & tsDiff.Seconds.ToString.PadRight(2)
 
             Progress.Value = Progress.Maximum
             Application.DoEvents()
