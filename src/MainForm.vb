@@ -94,7 +94,7 @@ Public Class MainForm
         End Try
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button1.Click
+    Private Sub btnStop_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnStop.Click
         StopNow = True
     End Sub
 
@@ -104,7 +104,7 @@ Public Class MainForm
         End
     End Sub
 
-    Private Sub Button2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button2.Click
+    Private Sub btnRestart_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnRestart.Click
         ' Ends a run still going before the new one starts; StopNow then keeps that run's summary from
         ' showing once the new run returns to its loop.
         StopNow = True
@@ -113,7 +113,7 @@ Public Class MainForm
         StopNow = True
     End Sub
 
-    Private Sub Button3_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button3.Click
+    Private Sub btnExit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnExit.Click
         End
     End Sub
 

@@ -129,7 +129,7 @@ Public Class MainFormTests
     <Fact>
     Public Sub StopEndsTheRunEarlyWithoutTheSummary()
         Answers.Enqueue({#1/1/2000#, 680})
-        Press = "Button1"
+        Press = "btnStop"
         WithMainForm(Sub(main)
                      Pump(AddressOf main.Show, Function() Press Is Nothing)
                      Dim bar = CType(Find(main, "Progress"), ProgressBar)
@@ -144,7 +144,7 @@ Public Class MainFormTests
         Answers.Enqueue({#6/15/2010 12:00:00 PM#, 2})
         WithMainForm(Sub(main)
                      Pump(AddressOf main.Show, Function() Messages = 1)
-                     Pump(AddressOf CType(Find(main, "Button2"), Button).PerformClick, Function() Messages = 2)
+                     Pump(AddressOf CType(Find(main, "btnRestart"), Button).PerformClick, Function() Messages = 2)
                      Assert.Equal(2, Dialogs)
                      AssertLabels(main, "06/14/2012 12:00:00", "06/14/2012 17:24:38", "Days: 0   Hours: 5  Minutes: 24 Seconds: 38")
                      End Sub)
@@ -154,7 +154,7 @@ Public Class MainFormTests
     Public Sub RestartDuringARunEndsItAndRunsOnlyTheNewOne()
         Answers.Enqueue({#1/1/2000#, 680})
         Answers.Enqueue({#6/15/2010 12:00:00 PM#, 2})
-        Press = "Button2"
+        Press = "btnRestart"
         WithMainForm(Sub(main)
                      Pump(AddressOf main.Show, Function() Messages > 0)
                      Assert.Equal(2, Dialogs)
